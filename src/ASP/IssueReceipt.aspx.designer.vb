@@ -7,6 +7,7 @@ Namespace ASP
 
     Public Class laundry_issuereceipt_aspx
         Inherits IssueReceipt
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -1034,7 +1035,7 @@ Namespace ASP
             DivLeftSelections = ctrl
             ctrl.ID = "DivLeftSelections"
             Dim accessor As IAttributeAccessor = ctrl
-            accessor.SetAttribute("style", "color: Black; padding: 0px; box-sizing: border-box;color:Black;" & vbCrLf & Space(29))
+            accessor.SetAttribute("style", "color: Black; padding: 0px; box-sizing: border-box;" & vbCrLf & Space(29))
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(44080, 394, True))
             parser.AddParsedSubObject(__BuildControlTblissueheader())
@@ -1622,8 +1623,6 @@ Namespace ASP
             UpdatePanel1 = ctrl
             ctrl.ContentTemplate = New CompiledTemplateBuilder(AddressOf __BuildControl__control10)
             ctrl.ID = "UpdatePanel1"
-            Dim accessor As IAttributeAccessor = ctrl
-            accessor.SetAttribute("style", "height: 100%")
             Return ctrl
         End Function
 
@@ -1781,8 +1780,6 @@ Namespace ASP
             UpdatePanel2 = ctrl
             ctrl.ContentTemplate = New CompiledTemplateBuilder(AddressOf __BuildControl__control81)
             ctrl.ID = "UpdatePanel2"
-            Dim accessor As IAttributeAccessor = ctrl
-            accessor.SetAttribute("style", "height: 100%")
             __BuildControl__control82(ctrl.Triggers)
             Return ctrl
         End Function
