@@ -55,7 +55,7 @@ Partial Public Class IssueReceipt
                             ' Exit Sub skips the rest of the first-load setup below, including the
                             ' label text, the empty item grid and the visibility settings at the
                             ' end.
-                            RunScript("$('#cmdSave').attr('disabled', 'disabled');", False)
+                            RunScript("$('#cmdSave').attr('disabled', 'disabled');", True)
                             Exit Sub
                         End If
                         ''section added for autopopulation of nursing station starts here 
@@ -411,7 +411,7 @@ Partial Public Class IssueReceipt
                     End With
                 Case "ClearRow"
                     'Clear Row Item
-                    RunScript("$('#rptItemSelection_txtITEMS').val('');$('#rptItemSelection_txtISSUEDquantity').val('');$('#rptItemSelection_txtRemarks').val('');", True)
+                    RunScript("$('[id$=_txtITEMS]').val('');$('[id$=_txtISSUEDquantity]').val('');$('[id$=_txtRemarks]').val('');", True)
                     With rptItemSelection
                         rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
                         RunScript("$('#rptItemSelection_txtITEMS').click();", False)
@@ -682,7 +682,7 @@ Partial Public Class IssueReceipt
 
             If rptItemSelection.Items.Count <= 0 Then
                 RunScript("ShowError('Warning','Cannot be proceed since items not included');", False)
-                RunScript("$('#rptItemSelection_txtITEMS').focus();$('#rptItemSelection_txtITEMS').click();event.preventDefault()", True)
+                RunScript("$('#rptItemSelection_txtITEMS').focus();$('#rptItemSelection_txtITEMS').click();", True)
                 Invalid = True
                 Return Invalid
             End If

@@ -15,10 +15,11 @@ Public Class ShellStandIn
     Public Sub ProcessRequest(ByVal context As HttpContext) Implements IHttpHandler.ProcessRequest
         context.Response.ContentType = "text/html"
         context.Response.Write("<!DOCTYPE html><html><head><title>Shell (stand-in)</title>" &
-            "<link rel=""stylesheet"" href=""node_modules/jquery-ui/themes/cupertino/jquery-ui.css"" />" &
+            "<link rel=""shortcut icon"" href=""Img/favicon.ico"" />" &
+            "<link rel=""stylesheet"" href=""node_modules/jquery-ui/dist/themes/cupertino/jquery-ui.css"" />" &
             "<style>.SMenu{display:block;margin:4px;cursor:pointer}.SMenuActive{font-weight:bold}</style>" &
             "<script src=""node_modules/jquery/dist/jquery.min.js""></script>" &
-            "<script src=""node_modules/jquery-ui/jquery-ui.js""></script></head><body>" &
+            "<script src=""node_modules/jquery-ui/dist/jquery-ui.min.js""></script></head><body>" &
             "<h3>Shell (stand-in)</h3>" &
             "<a class=""SMenu"" data-url=""Laundry/IssueReceipt.aspx?Module=LAUNDRY"">Laundry Issue/Receipt</a>" &
             "<a class=""SMenu"" data-url=""Laundry/IssueReceipt.aspx?From=NS&amp;Module=NURSING"">Laundry Return from Nursing Station</a>" &

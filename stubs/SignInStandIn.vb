@@ -22,7 +22,7 @@ Public Class SignInStandIn
             Return
         End If
         context.Response.ContentType = "text/html"
-        context.Response.Write("<!DOCTYPE html><html><head><title>Sign in (stand-in)</title></head><body>" &
+        context.Response.Write("<!DOCTYPE html><html><head><title>Sign in (stand-in)</title><link rel=""shortcut icon"" href=""Img/favicon.ico"" /></head><body>" &
             "<h3>Sign in (stand-in)</h3><form method=""post"" action=""SignIn.aspx"">" &
             "<p><label>User code <input name=""UserCode"" /></label></p>" &
             "<p><label>Hospital code <input name=""HoCode"" /></label></p>" &
