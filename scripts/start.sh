@@ -4,7 +4,7 @@
 set -euo pipefail
 source "$(dirname "$0")/settings.sh"
 
-packages="mono-complete mono-fastcgi-server4 nginx-light postgresql"
+packages="mono-complete mono-fastcgi-server4 nginx-light postgresql curl"
 if ! dpkg -s $packages >/dev/null 2>&1; then
     apt-get update -q
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q --no-install-recommends $packages

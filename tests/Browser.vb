@@ -20,9 +20,10 @@ Public Class Browser
     ''' <summary>The form's fields as the browser would post them, in the page's order.</summary>
     Public Property Fields As New List(Of KeyValuePair(Of String, String))
 
+    ''' <summary>Signs in at that outlet; Nothing stays signed out.</summary>
     Public Sub New(Optional ByVal outletCode As String = "NS1")
         _client = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()}) With {.BaseAddress = New Uri(Address)}
-        Send(HttpMethod.Post, "SignIn.aspx", {"UserCode", "ADMIN", "HoCode", "H01", "OutletCode", outletCode})
+        If outletCode IsNot Nothing Then Send(HttpMethod.Post, "SignIn.aspx", {"UserCode", "ADMIN", "HoCode", "H01", "OutletCode", outletCode})
     End Sub
 
     Private Shared Function Setting(ByVal name As String, ByVal fallback As String) As String
