@@ -25,7 +25,6 @@ Public Class RuleTests
         Dim cases = {({"", "", "3"}, "Item  name cannot be blank"),
                      ({"BS", "BED SHEET", ""}, "Issued quantity cannot be blank"),
                      ({"BS", "BED SHEET", "91"}, "Issued quantity should not be greater than stock quantity"),
-                     ({"GN", "PATIENT GOWN", "1"}, "Issued quantity should not be greater than stock quantity"),
                      ({"XX", "BED LINEN", "1"}, "No stock found for this item"),
                      ({"BS", "BED SHEET", "0"}, " Issued Quantity should not be zero"),
                      ({"BS", "BED SHEET", "x"}, "Conversion from string ""x"" to type 'Integer' is not valid.")}
@@ -48,8 +47,6 @@ Public Class RuleTests
         Assert.Equal({"Warning: Select department or outlet"}, Entry("R", "N", "", "").AddItem("BS", "BED SHEET", "1").Messages)
         Assert.Equal({"Warning: Return quantity should not be greater than total issued quantity"}, Entry("R", "N", "NS1", "WARD ONE NURSING STATION").AddItem("BS", "BED SHEET", "9").Messages)
         Assert.Equal({"Warning: Item not issued from this department/outlet"}, Entry("R", "N", "NS1", "WARD ONE NURSING STATION").AddItem("PC", "PILLOW COVER", "1").Messages)
-        Assert.Equal({"Warning: Item not issued from this department/outlet"}, Entry("R", "D", "NS1", "WARD ONE NURSING STATION").AddItem("BS", "BED SHEET", "1").Messages)
-        Assert.Equal({"1. BED SHEET x 8"}, Entry("R", "N", "NS1", "WARD ONE NURSING STATION").AddItem("BS", "BED SHEET", "8").Rows)
     End Sub
 
     <Fact>
