@@ -18,14 +18,8 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' Runs the query with its parameters given as name, value, name, value...
         ''' </summary>
         Friend Function FillTable(ByVal sql As String, ByVal ParamArray parameters() As Object) As DataTable
-            Using connection As NpgsqlConnection = OpenConnection()
-                Return FillTable(connection, Nothing, sql, parameters)
-            End Using
-        End Function
-
-        Friend Function FillTable(ByVal connection As NpgsqlConnection, ByVal transaction As NpgsqlTransaction, ByVal sql As String, ByVal ParamArray parameters() As Object) As DataTable
             Dim table As New DataTable
-            Using adapter As New NpgsqlDataAdapter(CreateCommand(connection, transaction, sql, parameters))
+            Using connection As NpgsqlConnection = OpenConnection(), adapter As New NpgsqlDataAdapter(CreateCommand(connection, Nothing, sql, parameters))
                 adapter.Fill(table)
             End Using
             Return table
