@@ -620,15 +620,17 @@ Partial Public Class IssueReceipt
                 RunScript("$('#cmdSave').attr('disabled', 'disabled');", False)
 
                 ' When a document number is held, the existing document is updated. Otherwise a
-                ' new one is added, and the returned number is stored both on the server and in
-                ' the client field.
+                ' new one is added, and the number returned on success is stored both on the
+                ' server and in the client field.
                 If hidDocNo.Value.Length > 0 Then
                     IssueReceiptDto.SerialNo = hidDocNo.Value
                     Result = bll.SaveLLissueReceipt(IssueReceiptDto, "goForEdit")
                 Else
                     Result = bll.SaveLLissueReceipt(IssueReceiptDto, "goForAdd")
-                    hidDocNo.Value = Result.ToString()
-                    RunScript("$('#hidDocNo').val('" & System.Web.HttpUtility.JavaScriptStringEncode(Result.ToString()) & "');")
+                    If TypeOf (Result) Is Integer Then
+                        hidDocNo.Value = Result.ToString()
+                        RunScript("$('#hidDocNo').val('" & System.Web.HttpUtility.JavaScriptStringEncode(Result.ToString()) & "');")
+                    End If
                 End If
             Else
                 Result = False
@@ -636,14 +638,16 @@ Partial Public Class IssueReceipt
             End If
 
 
-            ' An Integer result means the save succeeded and the form is reset. A Boolean result,
-            ' including the False set for an empty list, shows the failure message. Any other
-            ' returned type shows no message at all.
+            ' An Integer result means the save succeeded and the form and the document number
+            ' are reset, so the next save adds a new document. A Boolean result, including the
+            ' False set for an empty list, shows the failure message. Any other returned type
+            ' shows no message at all.
             If TypeOf (Result) Is Integer Then
                 clear()
                 RunScript("ShowError('Info','Data Saved Successfully');", False)
                 RunScript("forFocusingCursor();", True)
                 hidDocNo.Value = ""
+                RunScript("$('#hidDocNo').val('');", False)
                 ddlType.Enabled = True
                 ddlOuSel.Enabled = True
             ElseIf TypeOf (Result) Is Boolean Then

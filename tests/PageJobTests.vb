@@ -127,6 +127,9 @@ Public Class PageJobTests
         Assert.Equal({"Info: Data Saved Successfully"}, page.Messages)
         Assert.Equal("", page("txtDNS"))
         Assert.Empty(page.Rows)
+        ' A browser's partial postback runs the registered scripts after the form is replaced, so
+        ' the last script to set the document number leaves the field the next save reads.
+        Assert.Equal("", Regex.Matches(page.Html, "\$\('#hidDocNo'\)\.val\('(\w*)'\)").Last().Groups(1).Value)
         Assert.Equal("I|D|CARD|Ward''s linen|BS|3", Database.Scalar("SELECT concat_ws('|', irc_transtype, irc_type, irc_dp_code, irc_remarks, iri_itm_code, iri_issued_qty) " &
                                                         "FROM ll_issue_receipt JOIN ll_issue_receipt_item ON iri_serial = irn_serial WHERE irn_serial = 4"))
         Assert.Equal(87, Stock("BS"))

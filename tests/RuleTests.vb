@@ -92,6 +92,8 @@ Public Class RuleTests
         Assert.Equal({"Warning: Sorry, Unable to save...Something went wrong "}, page.Messages)
         Assert.Equal({"1. BED SHEET x 3", "2. TOWEL x 1"}, page.Rows)
         Assert.Equal("3|90", Database.Scalar("SELECT (SELECT count(*) FROM ll_issue_receipt) || '|' || lln_stock FROM ll_item WHERE itm_code = 'BS'"))
+        page("rptItemSelection$ctl02$hidItemCode") = "TW"
+        Assert.Equal({"Info: Data Saved Successfully"}, page.Click("cmdSave").Messages)
     End Sub
 
     <Fact>
