@@ -243,7 +243,7 @@ Partial Public Class IssueReceipt
             ViewState.Item("Added") = ""
             ' This flag is set when the header fields were locked. It carries across postbacks so
             ' the header stays locked after each row command.
-            If Session("statusBaseControl").ToString = "disabled" Then
+            If CStr(Session("statusBaseControl")) = "disabled" Then
                 setBaseControlsDisabled()
                 Added = True
             End If
@@ -306,9 +306,9 @@ Partial Public Class IssueReceipt
                         CType(ctlInitial.FindControl("txtITEMS"), TextBox).Focus()
                         Exit Sub
                     End If
-                    ' The zero check runs after the stock comparison, so a zero quantity passes
-                    ' the stock check and is then rejected here.
-                    If Val(CType(ctlInitial.FindControl("txtISSUEDquantity"), TextBox).Text) = 0 Then
+                    ' The zero check runs after the stock comparison, so a zero or negative
+                    ' quantity passes the stock check and is then rejected here.
+                    If Val(CType(ctlInitial.FindControl("txtISSUEDquantity"), TextBox).Text) <= 0 Then
                         RunScript("ShowError('Warning',' Issued Quantity should not be zero');", False)
                         CType(ctlInitial.FindControl("txtISSUEDquantity"), TextBox).Focus()
                         Exit Sub
@@ -346,7 +346,7 @@ Partial Public Class IssueReceipt
                         hdnMode.Value = ""
                         dr = dt.Select("SLno='" & CType(footerControl.FindControl("hidFootItemSlno"), HtmlControls.HtmlInputHidden).Value & "'").FirstOrDefault
                     Else
-                        If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text & "'").Count = 0 Then
+                        If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text.Replace("'", "''") & "'").Count = 0 Then
                             dr = dt.NewRow
 
                             Slno += 1
@@ -371,7 +371,7 @@ Partial Public Class IssueReceipt
 
                     ' An edited row is already in the table, so a row is added only when no listed
                     ' row has this item name.
-                    If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text & "'").Count = 0 Then dt.Rows.Add(dr)
+                    If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text.Replace("'", "''") & "'").Count = 0 Then dt.Rows.Add(dr)
                     dt.AcceptChanges()
 
                     rptItemSelection.DataSource = dt
@@ -427,7 +427,7 @@ Partial Public Class IssueReceipt
                     For i = 0 To rptItemSelection.Items.Count - 1
                         If e.CommandArgument = CType(ch.Items(i).FindControl("hidSLno"), HtmlControls.HtmlInputHidden).Value Then
                             Dim footerControl As System.Web.UI.Control = rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0)
-                            If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text & "'").Count = 0 Then
+                            If dt.Select("ItemName='" & CType(footerControl.FindControl("txtITEMS"), TextBox).Text.Replace("'", "''") & "'").Count = 0 Then
                                 CType(footerControl.FindControl("txtITEMactiveList"), HtmlControls.HtmlInputHidden).Value = CType(rptItemSelection.Items(i).FindControl("hidItemName"), HtmlControls.HtmlInputHidden).Value
                                 CType(footerControl.FindControl("txtITEMS"), TextBox).Text = CType(rptItemSelection.Items(i).FindControl("hidItemName"), HtmlControls.HtmlInputHidden).Value
                                 CType(footerControl.FindControl("txtITEMhideList"), HtmlControls.HtmlInputHidden).Value = CType(rptItemSelection.Items(i).FindControl("hidItemCode"), HtmlControls.HtmlInputHidden).Value
