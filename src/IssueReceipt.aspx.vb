@@ -9,8 +9,6 @@ Partial Public Class IssueReceipt
     Dim _genFun As New GenFunction
     Private _LaundryBLL As New LaundryBLL
     Dim _dt As New DataTable
-    Dim RefProcessdate As Date
-    Dim EntryProcessdate As Date
     Dim deptns As String = ""
     Dim NAMEdeptns As String = ""
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -232,7 +230,6 @@ Partial Public Class IssueReceipt
             Dim Added As Boolean = False
             Dim Slno As Integer = 0
             Dim i As Integer = 0
-            Dim inDataTable As Integer
             dt.Columns.Add("SLno")
             dt.Columns.Add("ItemCode")
             dt.Columns.Add("ItemName")
@@ -333,7 +330,6 @@ Partial Public Class IssueReceipt
                         dr.Item("Quantity") = Val(CType(ch.Items(i).FindControl("hidIssuedQuantity"), HtmlControls.HtmlInputHidden).Value)
                         dr.Item("Remarks") = CType(ch.Items(i).FindControl("hidRemarks"), HtmlControls.HtmlInputHidden).Value
                         dr.Item("Damage") = CType(ch.Items(i).FindControl("hidDamage"), HtmlControls.HtmlInputHidden).Value
-                        inDataTable = dr.Item("SLno")
                         dt.Rows.Add(dr)
                     Next
                     ch = Nothing
@@ -367,7 +363,6 @@ Partial Public Class IssueReceipt
                     Else
                         dr.Item("Damage") = "N"
                     End If
-                    inDataTable = dr.Item("SLno")
 
                     ' An edited row is already in the table, so a row is added only when no listed
                     ' row has this item name.
@@ -501,7 +496,6 @@ Partial Public Class IssueReceipt
     ''' </summary>
     Sub clear()
         Try
-            Dim bll As New LaundryBLL
             txtDate.Value = ""
             txtDNS.Value = ""
             txtRemarks.Value = ""
@@ -533,8 +527,7 @@ Partial Public Class IssueReceipt
     End Sub
     Sub initializeDatas()
         Try
-            Dim bll As New LaundryBLL
-            Dim b1 As Boolean = FillRepeater()
+            FillRepeater()
             txtDNS.Style.Add("width", "45.6%")
         Catch ex As Exception
             Dim _genFun As New GenFunction
@@ -562,7 +555,6 @@ Partial Public Class IssueReceipt
             Dim itemList As New List(Of LLissueReceiptITEMdto)
             Dim bll As New LaundryBLL
             Dim genFun As New GenFunction
-            Dim dtIssueandReceipt As New DataTable
             Dim Result = New Object
             Dim strRefDate As Date
             ' If the date text is empty, strRefDate keeps the default Date value.
@@ -930,7 +922,7 @@ Partial Public Class IssueReceipt
             If rptItemSelection.Items.Count > 0 Then
                 rptItemSelection.DataSource = Nothing
                 rptItemSelection.DataBind()
-                Dim b1 As Boolean = FillRepeater()
+                FillRepeater()
                 ddlOuSel.Focus()
             Else
                 ddlOuSel.Focus()
