@@ -218,7 +218,6 @@ Partial Public Class IssueReceipt
             rptItemSelection.DataBind()
             Return True
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
@@ -453,7 +452,6 @@ Partial Public Class IssueReceipt
             End Select
         Catch ex As Exception
             RunScript("ShowError('Warning','" & System.Web.HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -474,7 +472,6 @@ Partial Public Class IssueReceipt
             ddlType.Enabled = True
             ddlOuSel.Enabled = True
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -486,7 +483,6 @@ Partial Public Class IssueReceipt
         Try
             RunScript("window.parent.$('#CallingPageDiv').dialog('close');", False)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -521,7 +517,6 @@ Partial Public Class IssueReceipt
             hidDocNo.Value = ""
             txtDNSHideList.Value = ""
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -530,7 +525,6 @@ Partial Public Class IssueReceipt
             FillRepeater()
             txtDNS.Style.Add("width", "45.6%")
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -554,12 +548,11 @@ Partial Public Class IssueReceipt
             Dim IssueReceiptDto As New LLissueReceiptDto
             Dim itemList As New List(Of LLissueReceiptITEMdto)
             Dim bll As New LaundryBLL
-            Dim genFun As New GenFunction
             Dim Result = New Object
             Dim strRefDate As Date
             ' If the date text is empty, strRefDate keeps the default Date value.
             If txtDate.Value <> "" Then
-                If Not genFun.ConvertToDate(txtDate.Value, strRefDate, "dd/MM/yyyy") Then
+                If Not _genFun.ConvertToDate(txtDate.Value, strRefDate, "dd/MM/yyyy") Then
                     Throw New Exception("Invalid Transaction Date")
                 End If
             End If
@@ -648,7 +641,6 @@ Partial Public Class IssueReceipt
             End If
         Catch ex As Exception
             RunScript("ShowError('Error','" & System.Web.HttpUtility.JavaScriptStringEncode(ex.Message) & "');", False)
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         Finally
             ' This runs on every path and is registered after any disable script above, so every
@@ -693,7 +685,6 @@ Partial Public Class IssueReceipt
             End If
             Return Invalid
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Function
@@ -702,7 +693,6 @@ Partial Public Class IssueReceipt
             divFooterTools.Visible = True
             divRepeater.Visible = True
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -715,7 +705,6 @@ Partial Public Class IssueReceipt
             Searchcontent.Visible = True
             RunScript("$('.issue').hide();", False)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -725,7 +714,6 @@ Partial Public Class IssueReceipt
             fillGrid()
             RunScript("SetSearchDatatable();", False)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -741,7 +729,6 @@ Partial Public Class IssueReceipt
             RunScript("$('#txtDNS').attr('disabled', 'disabled');", False)
             Session("statusBaseControl") = "disabled"
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -753,7 +740,6 @@ Partial Public Class IssueReceipt
             RunScript("$('#txtDNS').removeAttr('disabled');", False)
             Session("statusBaseControl") = ""
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -798,7 +784,6 @@ Partial Public Class IssueReceipt
             End If
             DataEntryVisible()
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -902,7 +887,6 @@ Partial Public Class IssueReceipt
             RunScript("$(txtDNS).focus();", False)
             RunScript("$(txtDNS).click();", False)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -912,7 +896,6 @@ Partial Public Class IssueReceipt
             RunScript("$(txtDNSSearch).focus();", False)
             RunScript("$(txtDNSSearch).click();", False)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -928,7 +911,6 @@ Partial Public Class IssueReceipt
                 ddlOuSel.Focus()
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
