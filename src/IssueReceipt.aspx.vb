@@ -30,8 +30,8 @@ Partial Public Class IssueReceipt
                     If Len(Session("OutletCode").ToString) > 0 Then
                         ' A result of zero or less means the session outlet is not mapped to
                         ' laundry, so saving is blocked.
-                        Dim flag As Integer = New LaundryBLL().ConfirmOutletMapped(Trim(CStr(Session("HoCode"))), Trim(Session("OutletCode").ToString()))
-                        If flag <= 0 Then
+                        Dim MappedCount As Integer = New LaundryBLL().ConfirmOutletMapped(Trim(CStr(Session("HoCode"))), Trim(Session("OutletCode").ToString()))
+                        If MappedCount <= 0 Then
                             Dim dtoutlets As New DataTable
                             Dim NursingDesc As String = ""
                             dtoutlets = (New NurseStationBLL()).GetOutlets("", "N", "NS", "")
@@ -58,18 +58,18 @@ Partial Public Class IssueReceipt
                         End If
                         ''section added for autopopulation of nursing station starts here 
 
-                        Dim dtoutlets1 As New DataTable
-                        dtoutlets1 = (New LaundryBLL().GetSavedOutlets(Trim(CStr(Session("HoCode")))))
+                        Dim dtSavedOutlets As New DataTable
+                        dtSavedOutlets = (New LaundryBLL().GetSavedOutlets(Trim(CStr(Session("HoCode")))))
 
 
                         ' A nursing station must appear among the saved outlets with DOC_TYPE 'N'
                         ' before it can be filled in automatically.
-                        If (dtoutlets1.Select("DOC_TYPE='N' and OU_CODE='" & Trim(Session("OutletCode").ToString) & "'").Count > 0) Then
-                            dtoutlets1 = dtoutlets1.Select("DOC_TYPE='N' and OU_CODE='" & Trim(Session("OutletCode").ToString) & "'").CopyToDataTable()
+                        If (dtSavedOutlets.Select("DOC_TYPE='N' and OU_CODE='" & Trim(Session("OutletCode").ToString) & "'").Count > 0) Then
+                            dtSavedOutlets = dtSavedOutlets.Select("DOC_TYPE='N' and OU_CODE='" & Trim(Session("OutletCode").ToString) & "'").CopyToDataTable()
 
                             ' This fills the outlet code and name on the client once the DOM is
                             ' ready. The third argument is left empty.
-                            _genFun.RunScript(Me, "InsertDepartmentNursingStation('" & System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(dtoutlets1.Rows(0)("OU_CODE"))) & "','" & System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(dtoutlets1.Rows(0)("DEPNAME"))) & "','');", True)
+                            _genFun.RunScript(Me, "InsertDepartmentNursingStation('" & System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(dtSavedOutlets.Rows(0)("OU_CODE"))) & "','" & System.Web.HttpUtility.JavaScriptStringEncode(Convert.ToString(dtSavedOutlets.Rows(0)("DEPNAME"))) & "','');", True)
 
                         Else
                             RunScript("ShowError('Warning','" & "Unable to set specified outlet" & "');", False)
@@ -226,7 +226,7 @@ Partial Public Class IssueReceipt
         Try
             Dim dt As New DataTable
             Dim dr As DataRow
-            Dim Added As Boolean = False
+            Dim BaseControlsDisabled As Boolean = False
             Dim Slno As Integer = 0
             Dim i As Integer = 0
             dt.Columns.Add("SLno")
@@ -241,7 +241,7 @@ Partial Public Class IssueReceipt
             ' the header stays locked after each row command.
             If CStr(Session("statusBaseControl")) = "disabled" Then
                 setBaseControlsDisabled()
-                Added = True
+                BaseControlsDisabled = True
             End If
             Select Case e.CommandName
                 Case "AddRow"
@@ -445,7 +445,7 @@ Partial Public Class IssueReceipt
                     End With
                     ' The lock is applied again after editing, because the row command replaced
                     ' the page's client scripts.
-                    If Added = True Then
+                    If BaseControlsDisabled = True Then
                         setBaseControlsDisabled()
                     End If
                     RunScript("$('#rptItemSelection_txtITEMS').focus();", True)
@@ -542,21 +542,21 @@ Partial Public Class IssueReceipt
                 Dim cmdevent As New RepeaterCommandEventArgs(rptItemSelection.Controls(rptItemSelection.Controls.Count - 1), imgobj, cmdeve)
                 rptItemSelection_ItemCommand(imgobj, cmdevent)
             End If
-            Dim validFlag As Boolean = validateIssueReceipt()
-            'flag = True means Invalid And stop saving
-            If validFlag = True Then Exit Sub
+            Dim Invalid As Boolean = validateIssueReceipt()
+            'Invalid = True stops saving
+            If Invalid = True Then Exit Sub
             Dim IssueReceiptDto As New LLissueReceiptDto
             Dim itemList As New List(Of LLissueReceiptITEMdto)
             Dim bll As New LaundryBLL
             Dim Result = New Object
-            Dim strRefDate As Date
-            ' If the date text is empty, strRefDate keeps the default Date value.
+            Dim RefDate As Date
+            ' If the date text is empty, RefDate keeps the default Date value.
             If txtDate.Value <> "" Then
-                If Not _genFun.ConvertToDate(txtDate.Value, strRefDate, "dd/MM/yyyy") Then
+                If Not _genFun.ConvertToDate(txtDate.Value, RefDate, "dd/MM/yyyy") Then
                     Throw New Exception("Invalid Transaction Date")
                 End If
             End If
-            IssueReceiptDto.ReferenceDate = strRefDate
+            IssueReceiptDto.ReferenceDate = RefDate
 
             If txtRemarks.Value = "" Then
                 IssueReceiptDto.Remarks = String.Empty
@@ -795,16 +795,16 @@ Partial Public Class IssueReceipt
         Try
 
 
-            Dim CurDt As Date
+            Dim FromDate As Date
             ' If a date box is empty, its date keeps the default Date value.
             If txtFRMdate.Value <> "" Then
-                If Not _genFun.ConvertToDate(txtFRMdate.Value, CurDt, "dd/MM/yyyy") Then
+                If Not _genFun.ConvertToDate(txtFRMdate.Value, FromDate, "dd/MM/yyyy") Then
                     Throw New Exception("Invalid Transaction Date")
                 End If
             End If
-            Dim CurDt1 As Date
+            Dim ToDate As Date
             If txtTOdate.Value <> "" Then
-                If Not _genFun.ConvertToDate(txtTOdate.Value, CurDt1, "dd/MM/yyyy") Then
+                If Not _genFun.ConvertToDate(txtTOdate.Value, ToDate, "dd/MM/yyyy") Then
                     Throw New Exception("Invalid Transaction Date")
                 End If
             End If
@@ -817,7 +817,7 @@ Partial Public Class IssueReceipt
                     NAMEdeptns = txtDNSSearch.Value
                 End If
             End If
-            _dt = _LaundryBLL.GetSearchGrid(CurDt, CurDt1, deptns, NAMEdeptns, 0)
+            _dt = _LaundryBLL.GetSearchGrid(FromDate, ToDate, deptns, NAMEdeptns, 0)
             Dim strExp As New System.Text.StringBuilder
             ' The type filter applies only when a specific type is chosen and no name is typed.
             ' Otherwise every row is listed and the total tab is highlighted.
