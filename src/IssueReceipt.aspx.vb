@@ -15,7 +15,7 @@ Partial Public Class IssueReceipt
         _genFun.CheckSession()
         If Not Page.IsPostBack Then
             txtTOdate.Value = _genFun.GetDateString(Now.Date, "dd/MM/yyyy")
-            Dim CountBackdate As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(CStr(Session("HoCode"))).ToString())
+            Dim CountBackdate As Integer = New LaundryBLL().GetLaundryQueryBackdays(Trim(CStr(Session("HoCode"))))
             ' The configured back-days are negated so the default search range ends today. For
             ' example, 7 back-days gives a from-date of today minus 7.
             CountBackdate *= -1
@@ -32,7 +32,7 @@ Partial Public Class IssueReceipt
                         ' laundry, so saving is blocked.
                         Dim MappedCount As Integer = New LaundryBLL().ConfirmOutletMapped(Trim(CStr(Session("HoCode"))), Trim(Session("OutletCode").ToString()))
                         If MappedCount <= 0 Then
-                            Dim dtoutlets As New DataTable
+                            Dim dtoutlets As DataTable
                             Dim NursingDesc As String = ""
                             dtoutlets = (New NurseStationBLL()).GetOutlets("", "N", "NS", "")
                             ' The filter is checked before CopyToDataTable, because
@@ -58,8 +58,8 @@ Partial Public Class IssueReceipt
                         End If
                         ''section added for autopopulation of nursing station starts here 
 
-                        Dim dtSavedOutlets As New DataTable
-                        dtSavedOutlets = (New LaundryBLL().GetSavedOutlets(Trim(CStr(Session("HoCode")))))
+                        Dim dtSavedOutlets As DataTable
+                        dtSavedOutlets = New LaundryBLL().GetSavedOutlets(Trim(CStr(Session("HoCode"))))
 
 
                         ' A nursing station must appear among the saved outlets with DOC_TYPE 'N'
@@ -100,9 +100,9 @@ Partial Public Class IssueReceipt
                 ' A DoctrNo query value opens a saved document. The header and items are loaded
                 ' first, and then FillRepeaterBySlno reloads them and locks the header.
                 If Not IsNothing(Request("DoctrNo")) Then
-                    ListGridViewforSearch(Request("DoctrNo").ToString.Trim)
+                    ListGridViewforSearch(Request("DoctrNo").Trim)
                     Session.Add("statusBaseControl", "disabled")
-                    hidDocNo.Value = Request("DoctrNo").ToString.Trim()
+                    hidDocNo.Value = Request("DoctrNo").Trim()
                     btnPrint.Visible = True
                     ' The outlet box is narrowed to 40% when the print button is shown, compared
                     ' with 45.6% in initializeDatas.
@@ -139,8 +139,8 @@ Partial Public Class IssueReceipt
     Private Function FillRepeaterBySlno(ByVal SlNo As Integer) As Boolean
         Try
             Dim dt As DataTable = New LaundryBLL().GetIssueAndRecieptBySlNo(Session("HoCode"), SlNo)
-            If Not IsNothing((dt)) And dt.Rows.Count > 0 Then
-                Dim dtIssueandReceiptDetails As New DataTable
+            If Not IsNothing(dt) And dt.Rows.Count > 0 Then
+                Dim dtIssueandReceiptDetails As DataTable
                 Dim strFields() As String = {"IRD_REFDATE", "IRC_TYPE", "OUTLETNAME", "OUTLETCODE", "IRC_REMARKS", "IRN_SERIAL", "IRC_TRANSTYPE", "EM_CODE", "EMC_NAME"}
                 ' The distinct projection reduces the per-item rows to the single header row of
                 ' the document, while dt keeps one row per item for binding.
@@ -259,7 +259,7 @@ Partial Public Class IssueReceipt
                         CType(ctlInitial.FindControl("txtISSUEDquantity"), TextBox).Focus()
                         Exit Sub
                     End If
-                    Dim dtStock As New DataTable
+                    Dim dtStock As DataTable
                     ' An issue is checked against the laundry stock (LLN_STOCK). A receipt is
                     ' checked against the quantity already issued to the chosen department or
                     ' outlet (STOCKQTY). Non-numeric quantity text makes CInt throw, and the Catch
@@ -399,17 +399,13 @@ Partial Public Class IssueReceipt
                     dt.AcceptChanges()
                     rptItemSelection.DataSource = dt
                     rptItemSelection.DataBind()
-                    With rptItemSelection
-                        rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
-                        RunScript("$('#rptItemSelection_txtITEMS').click();", False)
-                    End With
+                    rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
+                    RunScript("$('#rptItemSelection_txtITEMS').click();", False)
                 Case "ClearRow"
                     'Clear Row Item
                     RunScript("$('[id$=_txtITEMS]').val('');$('[id$=_txtISSUEDquantity]').val('');$('[id$=_txtRemarks]').val('');", True)
-                    With rptItemSelection
-                        rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
-                        RunScript("$('#rptItemSelection_txtITEMS').click();", False)
-                    End With
+                    rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
+                    RunScript("$('#rptItemSelection_txtITEMS').click();", False)
                 ' The chosen row's values are copied into the footer fields and the mode is set to
                 ' "E". The row stays in the list until AddRow submits the footer again, and then
                 ' the row is replaced by its serial.
@@ -439,10 +435,8 @@ Partial Public Class IssueReceipt
                         End If
                     Next
                     ch = Nothing
-                    With rptItemSelection
-                        rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
-                        RunScript("$('#rptItemSelection_txtITEMS').click();", False)
-                    End With
+                    rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS").Focus()
+                    RunScript("$('#rptItemSelection_txtITEMS').click();", False)
                     ' The lock is applied again after editing, because the row command replaced
                     ' the page's client scripts.
                     If BaseControlsDisabled = True Then
@@ -535,7 +529,7 @@ Partial Public Class IssueReceipt
     ''' </summary>
     Protected Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
-            If Not (((CType(rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS"), TextBox).Text = ""))) Then
+            If CType(rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("txtITEMS"), TextBox).Text <> "" Then
                 Dim imgobj As ImageButton
                 imgobj = rptItemSelection.Controls(rptItemSelection.Controls.Count - 1).Controls(0).FindControl("imgAdd")
                 Dim cmdeve As New CommandEventArgs(imgobj.CommandName, imgobj.CommandArgument)
@@ -548,7 +542,7 @@ Partial Public Class IssueReceipt
             Dim IssueReceiptDto As New LLissueReceiptDto
             Dim itemList As New List(Of LLissueReceiptITEMdto)
             Dim bll As New LaundryBLL
-            Dim Result = New Object
+            Dim Result As Object
             Dim RefDate As Date
             ' If the date text is empty, RefDate keeps the default Date value.
             If txtDate.Value <> "" Then
